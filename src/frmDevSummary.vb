@@ -1,0 +1,10 @@
+Option Strict Off
+Option Explicit On
+Friend Class frmDevSummary
+	Inherits System.Windows.Forms.Form
+
+	' MNDeviceSummary_Click calls Show, then Activate, so each opening reads the device again.
+	Private Sub frmDevSummary_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+		TxtSummary.Text = TemperatureDisplay.GetDeviceSummary()
+	End Sub
+End Class
