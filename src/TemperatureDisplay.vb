@@ -1404,7 +1404,7 @@ dunt:
                         Case 3
                         Case 4
                             Channel_No = RX_Mem(7)
-                            If Channel_No < 0 Or &H20 < SaveChannelNum Then
+                            If Channel_No < 0 Or &H20 < Channel_No Then
                                 VerifyData = False
                                 Exit Function
                             End If
@@ -1517,16 +1517,16 @@ dunt:
         Try
             RcvMode = &H3F
             st = st & vbCrLf & "Table Version... " & FTC.GetTableVer(SerialPort1)
-            RcvMode = &H29
         Catch
         Finally
+            RcvMode = &H29
         End Try
         Try
             RcvMode = &H3F
             st = st & vbCrLf & "Firmware Version... " & FTC.GetFWVer(SerialPort1)
-            RcvMode = &H29
         Catch
         Finally
+            RcvMode = &H29
         End Try
         st = st & vbCrLf & "Part No... ASY-" & String.Format("{0:x4}", ProdNum).ToString & Chr(ProdVer).ToString & "-" & Chr(ProdRev).ToString
         st = st & vbCrLf & "Model No... FGA-" & String.Format("{0:x4}", SensorModeNum).ToString & Chr(SensorModeVer).ToString & "-" & Chr(SensorModeRev).ToString

@@ -7,10 +7,18 @@ Module Fixture
     Private Const PeerEnd As String = "/tmp/tempmonitor-test-peer"
     Private ReadOnly Started As New List(Of Process)
     Public Peer As SerialPort
+    Private ReadOnly Retired As New List(Of Form)
+
+    ''' <summary>The program's My.Forms: its forms' default instances.</summary>
+    ReadOnly Property Forms As Global.TempMonitor.My.MyProject.MyForms
+        Get
+            Return Global.TempMonitor.My.MyProject.Forms
+        End Get
+    End Property
 
     ''' <summary>The main form through My.Forms, shown (so loaded) once.</summary>
     Function Main() As TemperatureDisplay
-        Dim f As TemperatureDisplay = Global.TempMonitor.My.MyProject.Forms.TemperatureDisplay
+        Dim f As TemperatureDisplay = Forms.TemperatureDisplay
         If Not f.Visible Then f.Show()
         Application.DoEvents()
         Return f
@@ -18,7 +26,9 @@ Module Fixture
 
     ''' <summary>Drops the main form, so that the next call of Main makes and loads a new one.</summary>
     Function NewMain() As TemperatureDisplay
-        Global.TempMonitor.My.MyProject.Forms.TemperatureDisplay = Nothing
+        ' Mono's finalizer of a disposed ToolStripComboBox crashes; a dropped form is kept alive.
+        Retired.Add(Forms.TemperatureDisplay)
+        Forms.TemperatureDisplay = Nothing
         Return Main()
     End Function
 
@@ -37,9 +47,11 @@ Module Fixture
     End Sub
 
     Private Sub Socat(ByVal args As String, ByVal link As String)
+        File.Delete(link)   ' a link left by a killed run points nowhere
         Dim p As Process = Process.Start(New ProcessStartInfo("socat", args) With {.UseShellExecute = False})
         Started.Add(p)
         If Not WaitFor(Function() File.Exists(link), 5000) Then Throw New Exception("socat gave no " & link)
+        Pause(500)
     End Sub
 
     ''' <summary>
@@ -48,7 +60,7 @@ Module Fixture
     ''' </summary>
     Function ConnectDevice() As TemperatureDisplay
         Dim f As TemperatureDisplay = Main()
-        If Not File.Exists(DevicePort) Then
+        If Not Started.Any(Function(p) p.StartInfo.Arguments.Contains(DevicePort)) Then
             Dim device As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FtcDevice.exe")
             Socat("pty,raw,echo=0,link=" & DevicePort & " EXEC:""mono " & device & """", DevicePort)
         End If
@@ -79,7 +91,10 @@ Module Fixture
         Return f
     End Function
 
-    ''' <summary>A 12-byte packet: temperature in C, the page and its bytes 7-11.</summary>
+    ''' <summary>
+    ''' A 12-byte packet: temperature in C, the page and its bytes 7-11; then a pause, as the
+    ''' device sends one about every 100 ms.
+    ''' </summary>
     Sub SendPacket(ByVal temperature As Double, ByVal page As Byte, ParamArray data() As Byte)
         Dim p(11) As Byte
         BitConverter.GetBytes(350000.0!).CopyTo(p, 0)
@@ -87,6 +102,7 @@ Module Fixture
         p(6) = page
         data.CopyTo(p, 7)
         Peer.Write(p, 0, 12)
+        Pause(100)
     End Sub
 
     Function ReadFromProgram(ByVal count As Integer) As Byte()
@@ -119,7 +135,7 @@ Module Fixture
 
     Sub StopAll()
         For Each p As Process In Started
-            If Not p.HasExited Then p.Kill()
+            If Not p.HasExited Then Process.Start("kill", CStr(p.Id)).WaitForExit()
         Next
     End Sub
 End Module

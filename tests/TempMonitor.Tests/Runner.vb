@@ -6,6 +6,7 @@ Module Runner
     Function Main() As Integer
         Dim passed As Integer = 0
         Dim failed As Integer = 0
+        Console.SetOut(New StreamWriter(Console.OpenStandardOutput()) With {.AutoFlush = True})
         SerialHost.SerialHost.Patch()
         Try
             For Each fixtureType As Type In GetType(Runner).Assembly.GetTypes().Where(Function(t) t.Name.EndsWith("Tests"))
