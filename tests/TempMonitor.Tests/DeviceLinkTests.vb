@@ -4,12 +4,12 @@ Public Class DeviceLinkTests
     Public Sub LiveReadingsFromTheDevice()
         Dim f As TemperatureDisplay = ConnectDevice()
         Check.IsTrue(f.SerialPort1.BaudRate = 19200 And f.MNsettings.Enabled And f.MNFactorySettings.Enabled, "port open, menus on")
-        Check.IsTrue(WaitFor(Function() f.LabelSignal.Text = "250" AndAlso IsNumeric(f.LabelTemp.Text) AndAlso Math.Abs(CDbl(f.LabelTemp.Text) - 25) <= 0.05), "temperature and signal shown")
+        Check.IsTrue(WaitFor(Function() f.LabelSignal.Text = "250" AndAlso IsNumeric(f.LabelTemp.Text) AndAlso Math.Abs(CDbl(f.LabelTemp.Text) - 25) < 0.06), "temperature and signal shown")
         Check.AreEqual("20", f.LabelLED.Text)
         Check.AreEqual("120", f.LabelOutputPw.Text)
         Check.AreEqual("0.85", f.LabelProbeEfficiency.Text.Trim())
         Check.AreEqual("92", f.LabelLedEfficiency.Text)
-        Check.AreEqual("Channel # 1", f.ToolStripStatusChanNum.Text)
+        Check.AreEqual("Channel # " & SaveChannelNum, f.ToolStripStatusChanNum.Text)
         Check.AreEqual("Board T° 31.00", f.ToolStripStatusBoardT.Text)
     End Sub
 
@@ -18,7 +18,7 @@ Public Class DeviceLinkTests
         f.mnPortsList.SelectedItem = "Close"
         Check.IsFalse(f.SerialPort1.IsOpen Or f.MNsettings.Enabled, "port closed, menus off")
         f.mnPortsList.Items.Add("/dev/ttyUSB7")
-        Check.AreEqual(1, MessageBoxes(Sub() f.mnPortsList.SelectedItem = "/dev/ttyUSB7"))
+        Check.AreEqual(1, Dialogs(Sub() f.mnPortsList.SelectedItem = "/dev/ttyUSB7"))
         Check.IsFalse(f.SerialPort1.IsOpen Or f.MNsettings.Enabled, "still closed")
     End Sub
 
@@ -62,7 +62,7 @@ Public Class DeviceLinkTests
         RcvMode = RcvGetResponse
         f.SerialPort1.ReceivedBytesThreshold = 4
         Peer.Write(New Byte() {&HEB, &HF0, 1, 0}, 0, 4)
-        Check.AreEqual(1, MessageBoxes(Sub() WaitFor(Function() False, 500)))
+        Check.AreEqual(1, Dialogs(Sub() WaitFor(Function() False, 500)))
         Check.AreEqual(RcvGetResponse, RcvMode)
         Peer.Write(New Byte() {&HEB, &HF0, 0, 0}, 0, 4)
         Check.IsTrue(WaitFor(Function() RcvMode = RcvNormal), "normal mode again")

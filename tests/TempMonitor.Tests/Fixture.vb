@@ -17,7 +17,7 @@ Module Fixture
     End Property
 
     ''' <summary>The main form through My.Forms, shown (so loaded) once.</summary>
-    Function Main() As TemperatureDisplay
+    Function MainForm() As TemperatureDisplay
         Dim f As TemperatureDisplay = Forms.TemperatureDisplay
         If Not f.Visible Then f.Show()
         Application.DoEvents()
@@ -25,11 +25,11 @@ Module Fixture
     End Function
 
     ''' <summary>Drops the main form, so that the next call of Main makes and loads a new one.</summary>
-    Function NewMain() As TemperatureDisplay
+    Function NewMainForm() As TemperatureDisplay
         ' Mono's finalizer of a disposed ToolStripComboBox crashes; a dropped form is kept alive.
         Retired.Add(Forms.TemperatureDisplay)
         Forms.TemperatureDisplay = Nothing
-        Return Main()
+        Return MainForm()
     End Function
 
     Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 3000) As Boolean
@@ -59,7 +59,7 @@ Module Fixture
     ''' pages to come in.
     ''' </summary>
     Function ConnectDevice() As TemperatureDisplay
-        Dim f As TemperatureDisplay = Main()
+        Dim f As TemperatureDisplay = MainForm()
         If Not Started.Any(Function(p) p.StartInfo.Arguments.Contains(DevicePort)) Then
             Dim device As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FtcDevice.exe")
             Socat("pty,raw,echo=0,link=" & DevicePort & " EXEC:""mono " & device & """", DevicePort)
@@ -77,7 +77,7 @@ Module Fixture
     ''' Opens the program's port on a pty pair whose other end, Peer, the test plays as the device.
     ''' </summary>
     Function ConnectPeer() As TemperatureDisplay
-        Dim f As TemperatureDisplay = Main()
+        Dim f As TemperatureDisplay = MainForm()
         If Peer Is Nothing Then
             Socat("pty,raw,echo=0,link=" & ProgramEnd & " pty,raw,echo=0,link=" & PeerEnd, PeerEnd)
             Peer = New SerialPort(PeerEnd, 19200)
@@ -115,15 +115,23 @@ Module Fixture
     End Function
 
     ''' <summary>
-    ''' Runs action while a timer closes every message box it opens; returns how many there were.
+    ''' Runs action while a timer answers each dialog it opens (a message box or an input box
+    ''' that is not one of the program's forms): with answer typed into its text box and OK, or
+    ''' else closed. Returns how many there were.
     ''' </summary>
-    Function MessageBoxes(ByVal action As Action) As Integer
+    Function Dialogs(ByVal action As Action, Optional ByVal answer As String = Nothing) As Integer
         Dim count As Integer = 0
         Dim closer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler closer.Tick, Sub()
-                                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name.Contains("MessageBox")).ToList()
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not x.GetType().FullName.StartsWith("TempMonitor")).ToList()
                                         count += 1
-                                        box.Close()
+                                        If answer Is Nothing Then
+                                            box.Close()
+                                        Else
+                                            Dim controls As List(Of Control) = box.Controls.Cast(Of Control)().ToList()
+                                            controls.OfType(Of TextBox)().First().Text = answer
+                                            controls.OfType(Of Button)().First(Function(x) x.Text = "OK").PerformClick()
+                                        End If
                                     Next
                                 End Sub
         closer.Start()

@@ -2,7 +2,7 @@
 Public Class StartTests
 
     Public Sub MainWindowOpensInAnonymousLayout()
-        Dim f As TemperatureDisplay = NewMain()
+        Dim f As TemperatureDisplay = NewMainForm()
         Check.IsTrue(f.FrameTemp.Visible And f.Frame3.Visible And f.Frame4.Visible And f.FrameOutputPw.Visible, "reading frames")
         Check.IsTrue(f.FrameProbeEfficiency.Visible And f.FrameLedEfficiency.Visible, "efficiency frames")
         Check.IsFalse(f.FrameUMonitor.Visible Or f.FrameTimeDecay.Visible, "factory frames")
@@ -15,13 +15,13 @@ Public Class StartTests
     Public Sub FlagFileOpensFactoryLayout()
         File.WriteAllText("C:\\PhotonEngineer.txt", "")
         Try
-            Dim f As TemperatureDisplay = NewMain()
+            Dim f As TemperatureDisplay = NewMainForm()
             Check.IsTrue(f.MNsettings.Available And f.MNFactorySettings.Available, "settings menus")
             Check.IsTrue(f.FrameUMonitor.Visible And f.FrameTimeDecay.Visible, "factory frames")
             Check.AreEqual(600, f.Height)
         Finally
             File.Delete("C:\\PhotonEngineer.txt")
-            NewMain()
+            NewMainForm()
         End Try
     End Sub
 End Class
