@@ -277,9 +277,8 @@ Friend Class TemperatureDisplay
             TX_Mem(2) = 5
             TX_Mem(3&) = &H1
 
-            ' SaveSetPwr must be 0-255 here, or the conversion to Byte throws. Clearing with &HFD
-            ' keeps it in range; setting with &H2 does not.
-            TX_Mem(4&) = SaveSetPwr
+            ' Only the low byte goes out; it carries bit 1.
+            TX_Mem(4&) = SaveSetPwr And &HFF
             SerialPort1.Write(TX_Mem, 0, 5)
 
         End If
@@ -306,7 +305,7 @@ Friend Class TemperatureDisplay
             TX_Mem(2) = 5
             TX_Mem(3&) = &H1
 
-            TX_Mem(4&) = SaveSetPwr
+            TX_Mem(4&) = SaveSetPwr And &HFF
             SerialPort1.Write(TX_Mem, 0, 5)
 
         End If
