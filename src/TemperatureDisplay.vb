@@ -524,7 +524,7 @@ Friend Class TemperatureDisplay
                 Case 4
                     SaveChannelNum = RX_Mem(7)
                     ' Four bytes, low byte first: 01 00 00 00 gives 1, 00 00 00 01 gives 16777216.
-                    SaveSeriNum = RX_Mem(8) + RX_Mem(9) * &H100 + RX_Mem(10) * &H10000 + RX_Mem(11) * &H10000 * &H100
+                    SaveSeriNum = RX_Mem(8) + RX_Mem(9) * &H100 + RX_Mem(10) * &H10000 + RX_Mem(11) * &H10000& * &H100
                 Case 5
                     ' Example: SaveLEDhourL = 100 gives 800 And &HFFFF = 800; with RX_Mem(7) = 1
                     ' the result is (65536 + 800) / 8 = 8292.
