@@ -8,15 +8,31 @@ Public Module SerialHost
     Private ReadOnly Thresholds As New Dictionary(Of SerialPort, Integer)
     Private Patched As Boolean = False
 
+    ''' <summary>
+    ''' Runs the program in an application domain of its own, so that it is that domain's entry
+    ''' assembly (My.Application.Info) and its own .config is in force, with the patches applied
+    ''' there.
+    ''' </summary>
     <STAThread()>
     Public Sub Main(ByVal args() As String)
+        Dim program As String = IO.Path.GetFullPath(args(0))
+        Dim setup As New AppDomainSetup With {
+            .ApplicationBase = AppDomain.CurrentDomain.BaseDirectory,
+            .ConfigurationFile = program & ".config"}
+        Dim domain As AppDomain = AppDomain.CreateDomain("TempMonitor", Nothing, setup)
+        domain.SetData("program", program)
+        domain.DoCallBack(AddressOf Prepare)
+        domain.ExecuteAssembly(program, args.Skip(1).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' In the program's domain: the patches, and its own libraries found beside it.
+    ''' </summary>
+    Private Sub Prepare()
+        Dim folder As String = IO.Path.GetDirectoryName(CStr(AppDomain.CurrentDomain.GetData("program")))
         Patch()
-        Dim program As Assembly = Assembly.LoadFrom(args(0))
-        ' The program's own libraries lie beside it, not beside the host.
-        Dim folder As String = IO.Path.GetDirectoryName(program.Location)
         AddHandler AppDomain.CurrentDomain.AssemblyResolve,
             Function(sender, e) Assembly.LoadFrom(IO.Path.Combine(folder, New AssemblyName(e.Name).Name & ".dll"))
-        program.EntryPoint.Invoke(Nothing, New Object() {args.Skip(1).ToArray()})
     End Sub
 
     Public Sub Patch()
