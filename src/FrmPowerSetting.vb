@@ -14,9 +14,9 @@ Friend Class FrmPowerSetting
 		FTCConstants.TX_Mem(2) = &H5
 		FTCConstants.TX_Mem(3) = &H1
 
-        If TemperatureDisplay.SerialPort1.IsOpen Then
-            ' Entries outside 50-500 are clamped to the 50 and 500 codes, and non-numeric text
-            ' makes CDbl throw.
+        If TemperatureDisplay.SerialPort1.IsOpen AndAlso IsNumeric(TxtPwr.Text) Then
+            ' Entries outside 50-500 are clamped to the 50 and 500 codes; non-numeric text sends
+            ' nothing.
             If CDbl(TxtPwr.Text) < 50 Then
                 FTCConstants.TX_Mem(4) = &H4
                 If OptionMax.Checked Then
@@ -30,9 +30,9 @@ Friend Class FrmPowerSetting
                 End If
 
             Else
-                ' The code is power*2/25, so steps of 50 give multiples of 4 and leave bit 0 free
-                ' for Max Cur, e.g. 350 gives 28, or 29 with Max Cur.
-                FTCConstants.TX_Mem(4) = CByte(CDbl(TxtPwr.Text) / 25 * 2)
+                ' The code is power*2/25, the power rounded to steps of 25 so that the code is even
+                ' and leaves bit 0 free for Max Cur, e.g. 350 gives 28, or 29 with Max Cur.
+                FTCConstants.TX_Mem(4) = CByte(Math.Round(CDbl(TxtPwr.Text) / 25) * 2)
 
                 If OptionMax.Checked Then
                     FTCConstants.TX_Mem(4) = FTCConstants.TX_Mem(4) Or CByte(1)

@@ -10,7 +10,9 @@ Public Class frmProbeEfficiency
 
     Private Sub Command1_Click(sender As Object, e As EventArgs) Handles Command1.Click
         Dim BytesArray(20) As Byte
-        If TemperatureDisplay.SerialPort1.IsOpen Then
+        ' The limit goes out as one byte in hundredths of a percent, as the device reports the
+        ' efficiency, so only 0 to 2.55 % can be sent.
+        If TemperatureDisplay.SerialPort1.IsOpen AndAlso IsNumeric(TxtOutput.Text) AndAlso Fits(TextProbeEfficiency.Text, 0, 2.55) Then
             FTCConstants.SaveEfficiencyOutput = CInt(TxtOutput.Text)
             ' The limit is kept in hundredths of a percent; the load handler divides it by 100
             ' again.
@@ -19,7 +21,6 @@ Public Class frmProbeEfficiency
             FTCConstants.TX_Mem(1) = &H6A   'Probe Efficiency
             FTCConstants.TX_Mem(2) = &HC
             FTCConstants.TX_Mem(3) = &H3
-            ' CByte throws above 255, so a limit above 2.55 % fails here.
             FTCConstants.TX_Mem(4) = CByte(FTCConstants.SaveEfficiencyAlarm)
             ' Only the low two bytes of the output are sent, low byte first on little-endian
             ' hosts.

@@ -417,13 +417,15 @@ Friend Class TemperatureDisplay
                     End If
                     If RX_Mem(0) = &HEB Then
                         If RX_Mem(1) = &HF0 Then
-                            ' Only EB F0 00 00 counts as success; then normal mode and the 12-byte
-                            ' threshold come back.
+                            ' Only EB F0 00 00 counts as success; either way normal mode and the
+                            ' 12-byte threshold come back.
                             If RX_Mem(2) = 0 And RX_Mem(3) = 0 Then
                                 RcvMode = &H29
                                 SerialPort1.ReceivedBytesThreshold = SerRXNumBytes
                             Else
                                 MsgBox("load calbration table failed 0")
+                                RcvMode = &H29
+                                SerialPort1.ReceivedBytesThreshold = SerRXNumBytes
                             End If
                         Else
                             'flush burf
@@ -936,6 +938,8 @@ dunt:
 
                 'create an instance of the File Stream Class.
 
+                ' A paused run still holds its file open.
+                If Not FileNum Is Nothing Then FileNum.Close()
                 If System.IO.File.Exists(LogFile) = True Then
                     System.IO.File.Delete(LogFile)
                 End If
@@ -1048,8 +1052,9 @@ dunt:
         ' After the last sample the timer stops, the Data Log form is reset for a new run and
         ' logCount is reloaded.
         If logCount = 0 Then
-            ' disable log file save timer
+            ' disable log file save timer and close the log file
             Timer2.Enabled = False
+            FileOperation(False)
             ' enable start button on Data Log Form
             frmDataLog.butPause.Enabled = False
             frmDataLog.butStartLog.Enabled = True
@@ -1473,9 +1478,9 @@ dunt:
     ''' </summary>
     Public Function CreateTableString() As String
         Dim rStr As String
-        If TbVerNum < &H99 Then
-            rStr = "SCL-00" & Hex(TbVerNum).ToString() & TbVer1 & "-" & TbVer2
-        ElseIf TbVerNum < &H999 Then
+        If TbVerNum < &H100 Then
+            rStr = "SCL-00" & Hex(TbVerNum).PadLeft(2, "0"c) & TbVer1 & "-" & TbVer2
+        ElseIf TbVerNum < &H1000 Then
             rStr = "SCL-0" & Hex(TbVerNum).ToString() & TbVer1 & "-" & TbVer2
         Else
             rStr = "SCL-" & Hex(TbVerNum).ToString() & TbVer1 & "-" & TbVer2
@@ -1485,9 +1490,9 @@ dunt:
     Public Function CreateFWString() As String
         Dim rStr As String
 
-        If FWVerNum < &H99 Then
-            rStr = "SCC-00" & Hex(FWVerNum).ToString() & FWVer1 & "-" & FWVer2
-        ElseIf FWVerNum < &H999 Then
+        If FWVerNum < &H100 Then
+            rStr = "SCC-00" & Hex(FWVerNum).PadLeft(2, "0"c) & FWVer1 & "-" & FWVer2
+        ElseIf FWVerNum < &H1000 Then
             rStr = "SCC-0" & Hex(FWVerNum).ToString() & FWVer1 & "-" & FWVer2
         Else
             rStr = "SCC-" & Hex(FWVerNum).ToString() & FWVer1 & "-" & FWVer2
@@ -1550,10 +1555,9 @@ dunt:
     Private Sub OptionsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MNSWOptions.Click
         ' Get the Software Update Interval in milliseconds
         Dim updateint As String
-        ' Timer1 paces screen refresh. A numeric entry below 1 makes the Timer throw; a
-        ' non-numeric entry falls back to 100 ms.
+        ' Timer1 paces screen refresh. A non-numeric entry or one below 1 falls back to 100 ms.
         updateint = InputBox("Enter software update interval in milliseconds (default=100 ms)", "Software Update Interval", "100")
-        If IsNumeric(updateint) Then
+        If Fits(updateint, 1, Integer.MaxValue) Then
             Timer1.Interval = FormatNumber(updateint)
         Else
             Timer1.Interval = 100
@@ -1585,6 +1589,8 @@ dunt:
             MsgBox("HiTable was not found")
             GoTo leave
         End If
+        ' The Settings menu is on before a port is open; then nothing is sent.
+        If Not SerialPort1.IsOpen Then GoTo leave
         Dim CalFile As IO.FileStream = IO.File.OpenRead(TableFile)
 
         ' The frame is 3 header bytes plus 196 table bytes, so TX_Mem must hold at least 199. If

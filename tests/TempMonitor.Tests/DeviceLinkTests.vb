@@ -58,17 +58,18 @@ Public Class DeviceLinkTests
 
     Public Sub CalibrationTableReply()
         Dim f As TemperatureDisplay = ConnectPeer()
-        ' As callFlieDialog leaves it after sending the table.
-        RcvMode = RcvGetResponse
-        f.SerialPort1.ReceivedBytesThreshold = 4
-        Peer.Write(New Byte() {&HEB, &HF0, 1, 0}, 0, 4)
-        Check.AreEqual(1, Dialogs(Sub() WaitFor(Function() False, 500)))
-        Check.AreEqual(RcvGetResponse, RcvMode)
-        Peer.Write(New Byte() {&HEB, &HF0, 0, 0}, 0, 4)
-        Check.IsTrue(WaitFor(Function() RcvMode = RcvNormal), "normal mode again")
-        Check.AreEqual(12, f.SerialPort1.ReceivedBytesThreshold)
-        SendPacket(22.5, 1, 28, 0, 0, 0, 0)
-        Check.IsTrue(WaitFor(Function() TempC = 22.5), "readings go on")
+        ' A failed load (status 1) shows a message; after either reply the readings go on.
+        For Each status As Byte In {1, 0}
+            ' As callFlieDialog leaves it after sending the table.
+            RcvMode = RcvGetResponse
+            f.SerialPort1.ReceivedBytesThreshold = 4
+            Peer.Write(New Byte() {&HEB, &HF0, status, 0}, 0, 4)
+            Check.AreEqual(CInt(status), Dialogs(Sub() WaitFor(Function() False, 500)))
+            Check.IsTrue(WaitFor(Function() RcvMode = RcvNormal), "normal mode again")
+            Check.AreEqual(12, f.SerialPort1.ReceivedBytesThreshold)
+            SendPacket(22.5 + status, 1, 28, 0, 0, 0, 0)
+            Check.IsTrue(WaitFor(Function() TempC = 22.5 + status), "readings go on")
+        Next
     End Sub
 
     Public Sub VersionRepliesAndNoReply()

@@ -67,6 +67,10 @@ Public Class FactoryTests
             box.Text = If(box.Name = "TxtFgaVer", "", "zz")
             CType(box.FindForm().Controls("Command1"), Button).PerformClick()
         Next
+        ' A probe efficiency limit above the byte's 2.55 %.
+        Forms.frmProbeEfficiency.Show()
+        Forms.frmProbeEfficiency.TextProbeEfficiency.Text = "5"
+        Forms.frmProbeEfficiency.Command1.PerformClick()
         Pause(300)
         Check.AreEqual(0, Peer.BytesToRead)
     End Sub

@@ -115,9 +115,9 @@ Module Fixture
     End Function
 
     ''' <summary>
-    ''' Runs action while a timer answers each dialog it opens (a message box or an input box
-    ''' that is not one of the program's forms): with answer typed into its text box and OK, or
-    ''' else closed. Returns how many there were.
+    ''' Runs action while a timer answers each dialog it opens (a message box, an input box or a
+    ''' file dialog, not one of the program's forms): with answer typed into its text box (the
+    ''' file name box) and OK (Open), or else closed. Returns how many there were.
     ''' </summary>
     Function Dialogs(ByVal action As Action, Optional ByVal answer As String = Nothing) As Integer
         Dim count As Integer = 0
@@ -129,8 +129,8 @@ Module Fixture
                                             box.Close()
                                         Else
                                             Dim controls As List(Of Control) = box.Controls.Cast(Of Control)().ToList()
-                                            controls.OfType(Of TextBox)().First().Text = answer
-                                            controls.OfType(Of Button)().First(Function(x) x.Text = "OK").PerformClick()
+                                            controls.First(Function(x) TypeOf x Is TextBox Or (TypeOf x Is ComboBox And x.Text = "")).Text = answer
+                                            controls.OfType(Of Button)().First(Function(x) x.Text = "OK" Or x.Text = "Open").PerformClick()
                                         End If
                                     Next
                                 End Sub

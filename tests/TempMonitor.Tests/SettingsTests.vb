@@ -35,7 +35,7 @@ Public Class SettingsTests
 
     Public Sub NonNumericEntriesSendNothing()
         ConnectPeer()
-        For Each box As TextBox In {Forms.frmAvgNo.TxtAvg, Forms.frmCaliNo.TxtCali, Forms.frmChnNo.TxtChn}
+        For Each box As TextBox In {Forms.frmAvgNo.TxtAvg, Forms.frmCaliNo.TxtCali, Forms.frmChnNo.TxtChn, Forms.FrmPowerSetting.TxtPwr}
             box.FindForm().Show()
             box.Text = "x"
             CType(box.FindForm().Controls("Command1"), Button).PerformClick()
@@ -67,6 +67,24 @@ Public Class SettingsTests
             Check.IsTrue(WaitFor(Function() SaveSetPwr = power), power & " nW came back")
         Next
         Check.IsTrue(f.GetDeviceSummary().Contains("Default Power ... 350 nW"), "summary")
+    End Sub
+
+    Public Sub PowerBetweenStepsKeepsTheMode()
+        ConnectPeer()
+        Forms.FrmPowerSetting.Show()
+        Forms.FrmPowerSetting.Option3mA.Checked = True
+        Forms.FrmPowerSetting.TxtPwr.Text = "60"
+        Forms.FrmPowerSetting.Command1.PerformClick()
+        Check.AreEqual("EF-45-05-01-04", BitConverter.ToString(ReadFromProgram(5)))
+    End Sub
+
+    Public Sub LoadCalTableWithoutAPort()
+        Dim f As TemperatureDisplay = MainForm()
+        f.mnPortsList.SelectedItem = "Close"
+        Dim table As String = Path.Combine(Path.GetTempPath(), "tempmonitor-test.dat")
+        File.WriteAllBytes(table, New Byte(195) {})
+        Check.AreEqual(1, Dialogs(Sub() f.callFlieDialog(), table))
+        Check.IsTrue(f.MainMenuOn And RcvMode = RcvNormal, "nothing sent, the menu comes back")
     End Sub
 
     Public Sub SoftwareOptionsSetTheRefresh()
