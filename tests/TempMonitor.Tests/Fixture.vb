@@ -7,7 +7,7 @@ Module Fixture
     Private Const PeerEnd As String = "/tmp/tempmonitor-test-peer"
     Private ReadOnly Started As New List(Of Process)
     Public Peer As SerialPort
-    Private ReadOnly Retired As New List(Of Form)
+    Private ReadOnly Retired As New List(Of TemperatureDisplay)
 
     ''' <summary>The program's My.Forms: its forms' default instances.</summary>
     ReadOnly Property Forms As Global.TempMonitor.My.MyProject.MyForms
@@ -142,6 +142,10 @@ Module Fixture
     End Function
 
     Sub StopAll()
+        ' Mono finalizes live objects too at exit, where that finalizer may crash.
+        For Each f As TemperatureDisplay In Retired.Append(Forms.TemperatureDisplay)
+            GC.SuppressFinalize(f.mnPortsList)
+        Next
         For Each p As Process In Started
             If Not p.HasExited Then Process.Start("kill", CStr(p.Id)).WaitForExit()
         Next
