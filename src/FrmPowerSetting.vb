@@ -10,7 +10,7 @@ Friend Class FrmPowerSetting
 	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
 		' Frame header in bytes 0-3; byte 4 carries both the power code and the error mode.
 		FTCConstants.TX_Mem(0) = &HEF
-		FTCConstants.TX_Mem(1) = &H45
+		FTCConstants.TX_Mem(1) = FTCConstants.CommWrMultiEE
 		FTCConstants.TX_Mem(2) = &H5
 		FTCConstants.TX_Mem(3) = &H1
 

@@ -273,12 +273,12 @@ Friend Class TemperatureDisplay
                 SaveSetPwr = (SaveSetPwr And &HFD)
             End If
             TX_Mem(0) = &H20
-            TX_Mem(1) = &H45
+            TX_Mem(1) = CommWrMultiEE
             TX_Mem(2) = 5
-            TX_Mem(3&) = &H1
+            TX_Mem(3) = &H1
 
             ' Only the low byte goes out; it carries bit 1.
-            TX_Mem(4&) = SaveSetPwr And &HFF
+            TX_Mem(4) = SaveSetPwr And &HFF
             SerialPort1.Write(TX_Mem, 0, 5)
 
         End If
@@ -301,11 +301,11 @@ Friend Class TemperatureDisplay
             End If
 
             TX_Mem(0) = &H20
-            TX_Mem(1) = &H45
+            TX_Mem(1) = CommWrMultiEE
             TX_Mem(2) = 5
-            TX_Mem(3&) = &H1
+            TX_Mem(3) = &H1
 
-            TX_Mem(4&) = SaveSetPwr And &HFF
+            TX_Mem(4) = SaveSetPwr And &HFF
             SerialPort1.Write(TX_Mem, 0, 5)
 
         End If
@@ -394,7 +394,7 @@ Friend Class TemperatureDisplay
         dtOld = DT
         Try
             Select Case RcvMode
-                Case &H29 ' Normal Data
+                Case RcvNormal ' Normal Data
 
                     RX_Mem = FTC.GetFTCPacket(SerialPort1, SerRXNumBytes) ' SerRXNumBytes = serial data size 
 
@@ -406,11 +406,11 @@ Friend Class TemperatureDisplay
                     End If
                 ' In these modes the handler must not read, so GetFWVer or the FTC version calls
                 ' can take the reply bytes themselves.
-                Case &H3F, &H45 ' Read FW Version
+                Case RcvGetFWVer, RcvGetTable ' Read FW Version
                     ' Nop
-                Case &H43 'load cal table
-                    RX_Mem = FTC.GetFTCPacket(SerialPort1, 4)
-                    ' A 7F 7F reply is dropped and RcvMode stays &H43, so the next 4 bytes are
+                Case RcvGetResponse 'load cal table
+                    RX_Mem = FTC.GetFTCPacket(SerialPort1, ResponseSize)
+                    ' A 7F 7F reply is dropped and RcvMode stays RcvGetResponse, so the next 4 bytes are
                     ' read as the reply again.
                     If RX_Mem(0) = &H7F And RX_Mem(1) = &H7F Then
                         Exit Sub
@@ -420,18 +420,18 @@ Friend Class TemperatureDisplay
                             ' Only EB F0 00 00 counts as success; either way normal mode and the
                             ' 12-byte threshold come back.
                             If RX_Mem(2) = 0 And RX_Mem(3) = 0 Then
-                                RcvMode = &H29
+                                RcvMode = RcvNormal
                                 SerialPort1.ReceivedBytesThreshold = SerRXNumBytes
                             Else
                                 MsgBox("load calbration table failed 0")
-                                RcvMode = &H29
+                                RcvMode = RcvNormal
                                 SerialPort1.ReceivedBytesThreshold = SerRXNumBytes
                             End If
                         Else
                             'flush burf
 
                             SerialPort1.Read(RX_Mem, 0, 8)
-                            RcvMode = &H29
+                            RcvMode = RcvNormal
                             SerialPort1.ReceivedBytesThreshold = SerRXNumBytes
 
                         End If
@@ -768,7 +768,7 @@ dun:
         factoryFlagFile = "C:\\PhotonEngineer.txt"
 
         ListPorts2ToolStripMenu(mnPortsList)
-        FTCmodel = 4
+        FTCmodel = FTCGTHT
         SerRXNumBytes = 12
 
         SetMenuItemsEnable(False)
@@ -1074,18 +1074,18 @@ dunt:
     ''' </summary>
     Private Sub MNfw_Click(sender As System.Object, e As System.EventArgs)
         Dim result As String
-        RcvMode = &H3F
+        RcvMode = RcvGetFWVer
         result = FTC.GetFWVer(SerialPort1)
-        RcvMode = &H29
+        RcvMode = RcvNormal
         MsgBox(result)
     End Sub
 
     Private Sub MNtable_Click(sender As System.Object, e As System.EventArgs)
-        RcvMode = &H45
+        RcvMode = RcvGetTable
 
         frmTableVer.LabelVer.Text = FTC.GetTableVer(SerialPort1)
         frmTableVer.Show()
-        RcvMode = &H29
+        RcvMode = RcvNormal
 
     End Sub
     Private Sub MNloadtable_Click(sender As System.Object, e As System.EventArgs)
@@ -1210,16 +1210,16 @@ dunt:
     Private Sub UpdateStatusString()
 
         Select Case FTCmodel
-            Case 1
+            Case FTCSTD
                 ClearStatusString()
-            Case 2 ' Gala
+            Case FTCHA ' Gala
                 ClearStatusString()
-            Case 3 ' Pegasus
+            Case FTCGT ' Pegasus
 
                 ClearStatusString()
-            Case 4 ' Draco
+            Case FTCGTHT ' Draco
 
-            Case 5 ' Brush
+            Case FTCGTHTSCC0221 ' Brush
 
 
         End Select
@@ -1238,38 +1238,38 @@ dunt:
 
         On Error GoTo dunt
         If SerialPort1.IsOpen Then
-            TX_Mem(0&) = &HEF
-            TX_Mem(1&) = &H41
-            TX_Mem(2&) = &H63
-            RcvMode = &H3F
-            SerialPort1.ReceivedBytesThreshold = 6
+            TX_Mem(0) = &HEF
+            TX_Mem(1) = CommSetMode
+            TX_Mem(2) = ModeRdFWVer
+            RcvMode = RcvGetFWVer
+            SerialPort1.ReceivedBytesThreshold = VERSION_LENGTH
             SerialPort1.DiscardInBuffer()
             SerialPort1.Write(TX_Mem, 0, 3)
 
             ErrDly = Date.Now.Ticks
             ' Wait for response
 
-            Do While SerialPort1.BytesToRead < 6
+            Do While SerialPort1.BytesToRead < VERSION_LENGTH
 
                 ' Ticks are 100 ns, so dividing by 10000 gives milliseconds.
                 If (Date.Now.Ticks - ErrDly) / 10000 < 100 Then
                     Thread.Sleep(1)
                 Else
-                    RcvMode = &H29
+                    RcvMode = RcvNormal
                     Exit Sub
                 End If
             Loop
-            RX_Mem = FTC.GetSerPortBytes(SerialPort1, 6)
+            RX_Mem = FTC.GetSerPortBytes(SerialPort1, VERSION_LENGTH)
             If RX_Mem(0) = &HEB And RX_Mem(1) = &HF0 Then
                 FWVerNum = RX_Mem(2) + (RX_Mem(3) * &H100&)
                 FWVer1 = Chr(RX_Mem(4))
                 FWVer2 = Chr(RX_Mem(5))
-                RcvMode = &H29
+                RcvMode = RcvNormal
                 SerialPort1.ReceivedBytesThreshold = SerRXNumBytes
             End If
         End If
 dunt:
-        RcvMode = &H29
+        RcvMode = RcvNormal
     End Sub
     ''' <summary>
     ''' Returns False for an all-zero packet and for a page number above 8. FTCmodel is set to 4 in
@@ -1305,7 +1305,7 @@ dunt:
             End If
 
             Select Case FTCmodel
-                Case 1
+                Case FTCSTD
                     ' Example: raw 2982 gives (2982 - 2732) / 10 = 25.0.
                     rcv3 = ((RX_Mem(2) + (RX_Mem(3) * 256)) - 2732) / 10
                     UVCur = RX_Mem(10)
@@ -1314,7 +1314,7 @@ dunt:
                         Exit Function
                     End If
 
-                Case 2
+                Case FTCHA
                     TemperatDK = ((RX_Mem(4) + (RX_Mem(5) * 256)) - Temp_Offset) / 100
                     n = RX_Mem(6)
                     If -80 > TemperatDK Or 450 < TemperatDK Or n < 0 Or 6 < n Then
@@ -1347,7 +1347,7 @@ dunt:
                         Case 7
                         Case 8
                     End Select
-                Case 3
+                Case FTCGT
                     rcv2 = FloatConversion(RX_Mem)
                     rcv2 /= 1000
                     TemperatDK = ((RX_Mem(4) + (RX_Mem(5) * 256)) - 27316) / 100
@@ -1382,7 +1382,7 @@ dunt:
                         Case 7
                         Case 8
                     End Select
-                Case 4
+                Case FTCGTHT
                     rcv2 = FloatConversion(RX_Mem)
                     rcv2 = rcv2 / 1000
                     TemperatDK = ((RX_Mem(4) + (RX_Mem(5) * 256)) - 27316) / 100 'conversion
@@ -1418,7 +1418,7 @@ dunt:
                         Case 8
                     End Select
                     VerifyData = True
-                Case 5
+                Case FTCGTHTSCC0221
                     m = RX_Mem(6)
                     If m < 0 Or 8 < m Then
                         VerifyData = False
@@ -1519,18 +1519,18 @@ dunt:
         st = "Date... " & Date.Now.Date.ToLongDateString & " " & Date.Now.ToLongTimeString
         st = st & vbCrLf & "Serial No... " & SaveSeriNum.ToString
         Try
-            RcvMode = &H3F
+            RcvMode = RcvGetFWVer
             st = st & vbCrLf & "Table Version... " & FTC.GetTableVer(SerialPort1)
         Catch
         Finally
-            RcvMode = &H29
+            RcvMode = RcvNormal
         End Try
         Try
-            RcvMode = &H3F
+            RcvMode = RcvGetFWVer
             st = st & vbCrLf & "Firmware Version... " & FTC.GetFWVer(SerialPort1)
         Catch
         Finally
-            RcvMode = &H29
+            RcvMode = RcvNormal
         End Try
         st = st & vbCrLf & "Part No... ASY-" & String.Format("{0:x4}", ProdNum).ToString & Chr(ProdVer).ToString & "-" & Chr(ProdRev).ToString
         st = st & vbCrLf & "Model No... FGA-" & String.Format("{0:x4}", SensorModeNum).ToString & Chr(SensorModeVer).ToString & "-" & Chr(SensorModeRev).ToString
@@ -1599,14 +1599,14 @@ dunt:
         CalFile.Read(TX_Mem, 3, 196)
         CalFile.Close()
         TX_Mem(0) = &HEF
-        TX_Mem(1) = &H44
+        TX_Mem(1) = CommWrLookUp
         ' &HC4 is 196, the table length; the write below sends TX_Mem(2) + 3 = 199 bytes.
         TX_Mem(2) = &HC4
         SerialPort1.Write(TX_Mem, 0, TX_Mem(2) + 3)
         ' The mode and the 4-byte threshold are set after the write; Data_Received then reads the
         ' acknowledgement.
-        RcvMode = &H43
-        SerialPort1.ReceivedBytesThreshold = 4
+        RcvMode = RcvGetResponse
+        SerialPort1.ReceivedBytesThreshold = ResponseSize
 
 leave:
         MainMenuOn = True
