@@ -47,7 +47,7 @@ Partial Class TemperatureDisplay
         Me.MNzero = New System.Windows.Forms.ToolStripMenuItem()
         Me.MNcali = New System.Windows.Forms.ToolStripMenuItem()
         Me.MNchannel = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MNavgNo = New System.Windows.Forms.ToolStripMenuItem()
         Me.MNPowerSetting = New System.Windows.Forms.ToolStripMenuItem()
         Me.MNLoadCalTable = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
@@ -307,7 +307,7 @@ Partial Class TemperatureDisplay
         '
         'MNsettings
         '
-        Me.MNsettings.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MNzero, Me.MNcali, Me.MNchannel, Me.ToolStripMenuItem1, Me.MNPowerSetting, Me.MNLoadCalTable, Me.ToolStripSeparator1, Me.MNSWOptions})
+        Me.MNsettings.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MNzero, Me.MNcali, Me.MNchannel, Me.MNavgNo, Me.MNPowerSetting, Me.MNLoadCalTable, Me.ToolStripSeparator1, Me.MNSWOptions})
         Me.MNsettings.Name = "MNsettings"
         Me.MNsettings.Size = New System.Drawing.Size(66, 24)
         Me.MNsettings.Text = "Settings"
@@ -330,11 +330,11 @@ Partial Class TemperatureDisplay
         Me.MNchannel.Size = New System.Drawing.Size(175, 22)
         Me.MNchannel.Text = "Channel No."
         '
-        'ToolStripMenuItem1
+        'MNavgNo
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(175, 22)
-        Me.ToolStripMenuItem1.Text = "Averaging No."
+        Me.MNavgNo.Name = "MNavgNo"
+        Me.MNavgNo.Size = New System.Drawing.Size(175, 22)
+        Me.MNavgNo.Text = "Averaging No."
         '
         'MNPowerSetting
         '
@@ -788,7 +788,7 @@ Partial Class TemperatureDisplay
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents MNDeviceSummary As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MNPowerSetting As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MNavgNo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents DataLogToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MNDataLog As System.Windows.Forms.ToolStripMenuItem

@@ -24,16 +24,15 @@ Friend Class TemperatureDisplay
     Public ComNo As Integer = 0
     Public openFileDialog As New OpenFileDialog()
     Dim FileNum As IO.StreamWriter
-    Dim FaultCoun As Integer = 0
+    Dim FaultCount As Integer = 0
     Dim MessageCount As Integer = 20
     Dim PrevPage As Integer = 0
     Public newFile As Boolean = True
     ''' <summary>
-    ''' Countdowns of samples still shown or logged as "NA" after a weak signal: throwCount1 for the
-    ''' log, throwCount2 for the display.
+    ''' Countdowns of samples still logged or shown as "NA" after a weak signal.
     ''' </summary>
-    Dim throwCount1 As Integer = 0
-    Dim throwCount2 As Integer = 0
+    Dim throwCountLog As Integer = 0
+    Dim throwCountShow As Integer = 0
     Private arrTemp() As Double = New Double(0) {}
     Private maxElements As Double
 
@@ -578,11 +577,11 @@ Friend Class TemperatureDisplay
         ' Each reading below 10 restarts the count, so "NA" stays for 18 refreshes after the last
         ' weak reading.
         If PwrData < 10 Then
-            throwCount2 = 18
+            throwCountShow = 18
         End If
-        If throwCount2 > 0 Then
+        If throwCountShow > 0 Then
             txtTemp = "NA"
-            throwCount2 -= 1
+            throwCountShow -= 1
         Else
             txtTemp = String.Format("{0,2:F}", TempC)
         End If
@@ -922,12 +921,12 @@ dunt:
     ''' </summary>
     Public Function FileOperation(ByVal Fopen As Boolean) As Boolean
 
-        Dim newTitles As String()
-        newTitles = New String() {"Period", "Date", "Time", "T[C]", "Tdk[us]", "Pwr[nW]",
+        Dim factoryTitles As String()
+        factoryTitles = New String() {"Period", "Date", "Time", "T[C]", "Tdk[us]", "Pwr[nW]",
             "ILED[mA]", "Optical Pwr", "Probe Efficiency[%]", "LED Efficiency[%]", "U Monitor", "Board Temp[C]", "Max Board Temp[C]"}
 
-        Dim password6_titles As String()
-        password6_titles = New String() {"Period", "Date", "Time", "T[C]", "Pwr[nW]",
+        Dim userTitles As String()
+        userTitles = New String() {"Period", "Date", "Time", "T[C]", "Pwr[nW]",
             "ILED[mA]", "Optical Pwr", "Probe Efficiency[%]", "LED Efficiency[%]", "Board Temp[C]", "Max Board Temp[C]"}
         If Fopen = True Then
             If newFile = True Then
@@ -950,9 +949,9 @@ dunt:
                 ' The full header includes Tdk and U Monitor; it must match the columns
                 ' Timer2_Tick adds when password = 6.
                 If password = 6 Then
-                    writeDataTitle(newTitles)
+                    writeDataTitle(factoryTitles)
                 Else
-                    writeDataTitle(password6_titles)
+                    writeDataTitle(userTitles)
                 End If
 
             Else
@@ -972,7 +971,7 @@ dunt:
     ''' Monitor) must stay in step with the header chosen in FileOperation, or the columns shift.
     ''' </summary>
     Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
-        Dim sperioStr As String  'to store the string to be written to file 
+        Dim periodStr As String  'to store the string to be written to file 
         Dim temp As String      ' Temp variable for new temperature value
         Dim D1 As String() ' to store date and time value
         Dim dt As String ' to store the date and time in string format
@@ -987,29 +986,29 @@ dunt:
 
         ' Pads to three digits: 7 becomes "007", 42 becomes "042".
         If period < 10 Then
-            sperioStr = "00" & period
+            periodStr = "00" & period
 
         ElseIf period < 100 Then
-            sperioStr = "0" & period
+            periodStr = "0" & period
         Else
-            sperioStr = period
+            periodStr = period
         End If
 
-        FileNum.Write("Peroid " & sperioStr + Convert.ToString(ControlChars.Tab) + D1(0) + Convert.ToString(ControlChars.Tab) + D1(1) + Convert.ToString(ControlChars.Tab))
+        FileNum.Write("Peroid " & periodStr + Convert.ToString(ControlChars.Tab) + D1(0) + Convert.ToString(ControlChars.Tab) + D1(1) + Convert.ToString(ControlChars.Tab))
 
         ' At sample time 5 the interval is 500 ms, so 12 rows cover about 6 s of "NA" after a weak
         ' signal.
         If PwrData < 10 Then
             If SaveSampleTime = 5 Then
-                throwCount1 = 12
+                throwCountLog = 12
             Else
-                throwCount1 = 6
+                throwCountLog = 6
             End If
         End If
 
-        If throwCount1 > 0 Then
+        If throwCountLog > 0 Then
             temp = String.Format("{0,-10:F}", "NA")
-            throwCount1 -= 1
+            throwCountLog -= 1
         Else
 
             ' Unlike the display, which always subtracts 27316, this uses Temp_Offset from the
@@ -1105,7 +1104,7 @@ dunt:
         End If
 
     End Sub
-    Private Sub TestToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles mnPortsList.Click
+    Private Sub mnPortsList_Click(sender As System.Object, e As System.EventArgs) Handles mnPortsList.Click
         ListPorts2ToolStripMenu(mnPortsList)
 
     End Sub
@@ -1137,7 +1136,7 @@ dunt:
     ''' opening. "Close" is the fixed last entry added by ListPorts2ToolStripMenu. Menus are enabled
     ''' only after a successful open.
     ''' </summary>
-    Private Sub mnPortsList_SelectedIndexChanged1(sender As System.Object, e As System.EventArgs) Handles mnPortsList.SelectedIndexChanged
+    Private Sub mnPortsList_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles mnPortsList.SelectedIndexChanged
         Dim s As String
         Dim portExists As Boolean
         Try
@@ -1552,7 +1551,7 @@ dunt:
         st = st & vbCrLf & "UV LED Lifetime (31 to 50mA) ... " & SaveLEDhourH.ToString & " hours"
         GetDeviceSummary = st
     End Function
-    Private Sub OptionsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MNSWOptions.Click
+    Private Sub MNSWOptions_Click(sender As System.Object, e As System.EventArgs) Handles MNSWOptions.Click
         ' Get the Software Update Interval in milliseconds
         Dim updateint As String
         ' Timer1 paces screen refresh. A non-numeric entry or one below 1 falls back to 100 ms.
@@ -1571,7 +1570,7 @@ dunt:
     ''' Runs on the STA thread started by MNLoadCalTable_Click, because the file dialog needs one.
     ''' Every exit goes through leave so MainMenuOn turns back on and Timer1 re-enables the menu.
     ''' </summary>
-    Public Sub callFlieDialog()
+    Public Sub callFileDialog()
         openFileDialog.Filter = "dat files (*.dat)|*.dat|All files (*.*)|*.*"
         openFileDialog.FilterIndex = 1
         openFileDialog.RestoreDirectory = True
@@ -1613,7 +1612,7 @@ leave:
 
     End Sub
     ''' <summary>
-    ''' The menu is disabled here and re-enabled by callFlieDialog through MainMenuOn, since that
+    ''' The menu is disabled here and re-enabled by callFileDialog through MainMenuOn, since that
     ''' thread cannot touch the menu itself.
     ''' </summary>
     Private Sub MNLoadCalTable_Click(sender As System.Object, e As System.EventArgs) Handles MNLoadCalTable.Click
@@ -1621,7 +1620,7 @@ leave:
         Dim DT As DateTime = Date.Now
         MainMenu1.Enabled = False
         MainMenuOn = False
-        Dim t As New Thread(New ThreadStart(AddressOf callFlieDialog))
+        Dim t As New Thread(New ThreadStart(AddressOf callFileDialog))
         t.SetApartmentState(ApartmentState.STA)
         t.Name = "FileDialog"
         t.Start()
@@ -1637,11 +1636,11 @@ leave:
     Private Sub MNbrdTemp_Click(sender As System.Object, e As System.EventArgs) Handles MNbrdTemp.Click
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles MNPowerSetting.Click
+    Private Sub MNPowerSetting_Click(sender As System.Object, e As System.EventArgs) Handles MNPowerSetting.Click
         FrmPowerSetting.Show()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click_1(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub MNavgNo_Click(sender As System.Object, e As System.EventArgs) Handles MNavgNo.Click
         frmAvgNo.Show()
     End Sub
 

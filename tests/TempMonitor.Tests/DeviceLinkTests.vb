@@ -60,7 +60,7 @@ Public Class DeviceLinkTests
         Dim f As TemperatureDisplay = ConnectPeer()
         ' A failed load (status 1) shows a message; after either reply the readings go on.
         For Each status As Byte In {1, 0}
-            ' As callFlieDialog leaves it after sending the table.
+            ' As callFileDialog leaves it after sending the table.
             RcvMode = RcvGetResponse
             f.SerialPort1.ReceivedBytesThreshold = 4
             Peer.Write(New Byte() {&HEB, &HF0, status, 0}, 0, 4)

@@ -83,7 +83,7 @@ Public Class SettingsTests
         f.mnPortsList.SelectedItem = "Close"
         Dim table As String = Path.Combine(Path.GetTempPath(), "tempmonitor-test.dat")
         File.WriteAllBytes(table, New Byte(195) {})
-        Check.AreEqual(1, Dialogs(Sub() f.callFlieDialog(), table))
+        Check.AreEqual(1, Dialogs(Sub() f.callFileDialog(), table))
         Check.IsTrue(f.MainMenuOn And RcvMode = RcvNormal, "nothing sent, the menu comes back")
     End Sub
 
