@@ -382,15 +382,6 @@ Friend Class TemperatureDisplay
     ''' polling reader, &amp;H43 expects the 4-byte cal table reply.
     ''' </summary>
     Private Sub Data_Received(sender As Object, e As SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
-        Dim Count As Integer = 0
-        Dim k As Integer = 0
-        Dim RXdata(0) As Byte
-        Dim DT As Date
-        Dim period As Long
-        Static dtOld As Date
-        DT = Date.Now
-        period = (DT - dtOld).TotalMilliseconds
-        dtOld = DT
         Try
             Select Case RcvMode
                 Case RcvNormal ' Normal Data
@@ -446,10 +437,6 @@ Friend Class TemperatureDisplay
     ''' applies them, so MainMenu1 and the labels are touched from one thread only.
     ''' </summary>
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
-        Static dtOld As Date = Now
-        Dim DT As Date = Date.Now
-        Dim period As Long = (DT - dtOld).TotalMilliseconds
-        dtOld = DT
         If Not MainMenuOn And MainMenu1.Enabled Then
             MainMenu1.Enabled = False
         End If
@@ -636,8 +623,7 @@ Friend Class TemperatureDisplay
     End Function
 
     Public Function ListPorts() As String()
-        Dim ports() As String = IO.Ports.SerialPort.GetPortNames
-        Return ports
+        Return IO.Ports.SerialPort.GetPortNames
 
     End Function
 
@@ -907,7 +893,7 @@ dunt:
         Dim i As Integer
         For i = 0 To titles.Length - 1
 
-            FileNum.Write(titles(i) + Convert.ToString(ControlChars.Tab))
+            FileNum.Write(titles(i) + ControlChars.Tab)
 
         Next
         FileNum.WriteLine()
@@ -994,7 +980,7 @@ dunt:
             periodStr = period
         End If
 
-        FileNum.Write("Peroid " & periodStr + Convert.ToString(ControlChars.Tab) + D1(0) + Convert.ToString(ControlChars.Tab) + D1(1) + Convert.ToString(ControlChars.Tab))
+        FileNum.Write("Peroid " & periodStr + ControlChars.Tab + D1(0) + ControlChars.Tab + D1(1) + ControlChars.Tab)
 
         ' At sample time 5 the interval is 500 ms, so 12 rows cover about 6 s of "NA" after a weak
         ' signal.
@@ -1018,25 +1004,25 @@ dunt:
 
         End If
 
-        FileNum.Write(String.Format("{0,-10:F}", temp) + Convert.ToString(ControlChars.Tab))
+        FileNum.Write(String.Format("{0,-10:F}", temp) + ControlChars.Tab)
 
         If password = 6 Then
-            FileNum.Write(String.Format("{0,-10:F}", RcvDK) + Convert.ToString(ControlChars.Tab))
+            FileNum.Write(String.Format("{0,-10:F}", RcvDK) + ControlChars.Tab)
         End If
-        FileNum.Write(String.Format("{0,-10:F}", PwrData) + Convert.ToString(ControlChars.Tab))
+        FileNum.Write(String.Format("{0,-10:F}", PwrData) + ControlChars.Tab)
 
-        FileNum.Write(String.Format("{0,-10:D}", UVCur) + Convert.ToString(ControlChars.Tab))
-        FileNum.Write(String.Format("{0,-12:D}", SaveOutputPw) + Convert.ToString(ControlChars.Tab))
+        FileNum.Write(String.Format("{0,-10:D}", UVCur) + ControlChars.Tab)
+        FileNum.Write(String.Format("{0,-12:D}", SaveOutputPw) + ControlChars.Tab)
 
-        FileNum.Write(String.Format("{0,-20:F}", (SaveProbeEfficiency * 0.01)) + Convert.ToString(ControlChars.Tab))
+        FileNum.Write(String.Format("{0,-20:F}", (SaveProbeEfficiency * 0.01)) + ControlChars.Tab)
 
-        FileNum.Write(String.Format("{0,-20:D}", SaveLedEfficiency) + Convert.ToString(ControlChars.Tab))
+        FileNum.Write(String.Format("{0,-20:D}", SaveLedEfficiency) + ControlChars.Tab)
 
         If password = 6 Then
-            FileNum.Write(String.Format("{0,-10:F}", SaveUMonitor) + Convert.ToString(ControlChars.Tab))
+            FileNum.Write(String.Format("{0,-10:F}", SaveUMonitor) + ControlChars.Tab)
         End If
 
-        FileNum.Write(String.Format("{0,-15:F}", BoardTemp) + Convert.ToString(ControlChars.Tab))
+        FileNum.Write(String.Format("{0,-15:F}", BoardTemp) + ControlChars.Tab)
 
         FileNum.WriteLine(String.Format("{0,-20:F}", SaveMaxTemperature))
         FileNum.Flush()
@@ -1276,16 +1262,14 @@ dunt:
     ''' </summary>
     Public Function VerifyData() As Boolean
         Try
-            Dim Test As Long
             Dim dataFlg As Boolean = True
 
             Dim UVLEDt4 As Integer
             Dim UVLED1 As Integer
             Dim Zero_span As Integer
 
-            Dim Sample_Time, Pwr_Data, n, m, Channel_No As Integer
+            Dim n, m, Channel_No As Integer
             Dim rcv3 As Single
-            Dim Serial_No As UInt64
             Dim rcv2, TemperatDK As Single
 
             'Verify that the normal data packet is good. 
@@ -1298,7 +1282,6 @@ dunt:
                 End If
             Next
             If dataFlg Then
-                dataFlg = True
                 VerifyData = False
                 Exit Function
             End If
@@ -1480,9 +1463,9 @@ dunt:
         If TbVerNum < &H100 Then
             rStr = "SCL-00" & Hex(TbVerNum).PadLeft(2, "0"c) & TbVer1 & "-" & TbVer2
         ElseIf TbVerNum < &H1000 Then
-            rStr = "SCL-0" & Hex(TbVerNum).ToString() & TbVer1 & "-" & TbVer2
+            rStr = "SCL-0" & Hex(TbVerNum) & TbVer1 & "-" & TbVer2
         Else
-            rStr = "SCL-" & Hex(TbVerNum).ToString() & TbVer1 & "-" & TbVer2
+            rStr = "SCL-" & Hex(TbVerNum) & TbVer1 & "-" & TbVer2
         End If
         CreateTableString = rStr
     End Function
@@ -1492,9 +1475,9 @@ dunt:
         If FWVerNum < &H100 Then
             rStr = "SCC-00" & Hex(FWVerNum).PadLeft(2, "0"c) & FWVer1 & "-" & FWVer2
         ElseIf FWVerNum < &H1000 Then
-            rStr = "SCC-0" & Hex(FWVerNum).ToString() & FWVer1 & "-" & FWVer2
+            rStr = "SCC-0" & Hex(FWVerNum) & FWVer1 & "-" & FWVer2
         Else
-            rStr = "SCC-" & Hex(FWVerNum).ToString() & FWVer1 & "-" & FWVer2
+            rStr = "SCC-" & Hex(FWVerNum) & FWVer1 & "-" & FWVer2
         End If
         CreateFWString = rStr
     End Function
@@ -1531,8 +1514,8 @@ dunt:
         Finally
             RcvMode = RcvNormal
         End Try
-        st = st & vbCrLf & "Part No... ASY-" & String.Format("{0:x4}", ProdNum).ToString & Chr(ProdVer).ToString & "-" & Chr(ProdRev).ToString
-        st = st & vbCrLf & "Model No... FGA-" & String.Format("{0:x4}", SensorModeNum).ToString & Chr(SensorModeVer).ToString & "-" & Chr(SensorModeRev).ToString
+        st = st & vbCrLf & "Part No... ASY-" & String.Format("{0:x4}", ProdNum) & Chr(ProdVer) & "-" & Chr(ProdRev)
+        st = st & vbCrLf & "Model No... FGA-" & String.Format("{0:x4}", SensorModeNum) & Chr(SensorModeVer) & "-" & Chr(SensorModeRev)
         st = st & vbCrLf & "Modbus Channel No... " & SaveChannelNum.ToString
         st = st & vbCrLf & "Averaging... " & SaveAveNmb.ToString
         st = st & vbCrLf & "Default Power ... " & SaveSetPwr.ToString & " nW"
@@ -1617,14 +1600,12 @@ leave:
     ''' </summary>
     Private Sub MNLoadCalTable_Click(sender As System.Object, e As System.EventArgs) Handles MNLoadCalTable.Click
 
-        Dim DT As DateTime = Date.Now
         MainMenu1.Enabled = False
         MainMenuOn = False
         Dim t As New Thread(New ThreadStart(AddressOf callFileDialog))
         t.SetApartmentState(ApartmentState.STA)
         t.Name = "FileDialog"
         t.Start()
-        Dim period As Long = (Date.Now - DT).TotalMilliseconds
 
     End Sub
 
