@@ -1,4 +1,4 @@
-' Issue 3: the device link, through clsFTC and the main form's own handlers.
+' The device link, through clsFTC and the main form's own handlers.
 Public Class DeviceLinkTests
 
     Public Sub LiveReadingsFromTheDevice()

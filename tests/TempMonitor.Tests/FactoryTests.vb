@@ -1,4 +1,4 @@
-' Issue 5: the Factory Settings menu's forms against the device stand-in, through their handlers.
+' The Factory Settings menu's forms against the device stand-in, through their handlers.
 Public Class FactoryTests
 
     Public Sub SensorOffsetReachesTheDevice()

@@ -1,4 +1,4 @@
-' Issue 6: Login, About, Device Information and Data Log.
+' Login, About, Device Information and Data Log.
 Public Class HelpToolsLogTests
 
     Private Sub Login(ByVal entry As String)

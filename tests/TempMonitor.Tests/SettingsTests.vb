@@ -1,4 +1,4 @@
-' Issue 4: the Settings menu's forms against the device stand-in, through their own handlers.
+' The Settings menu's forms against the device stand-in, through their own handlers.
 Public Class SettingsTests
 
     Public Sub AveragingNoReachesTheDevice()

@@ -1,4 +1,4 @@
-' Issue 2: the main window opens in the anonymous layout, or with the flag file in the factory one.
+' The main window opens in the anonymous layout, or with the flag file in the factory one.
 Public Class StartTests
 
     Public Sub MainWindowOpensInAnonymousLayout()
