@@ -133,10 +133,7 @@ Module FTCConstants
     Public Const ResponseSize As Integer = 4
     Public Const DefSamples As Integer = 10           ' default used in Rightmeaning() and UpditeLHStatistic()
 
-    ''' <summary>
-    ''' The Integer 0 converts to False.
-    ''' </summary>
-    Public NormalDataShowUpdate As Boolean = 0
+    Public NormalDataShowUpdate As Boolean = False
     Public DiscardInBuf As Boolean = False   '08/10/2012
     Public RcvDK As Double
     Public TempDt As Integer
